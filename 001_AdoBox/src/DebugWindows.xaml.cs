@@ -24,6 +24,9 @@ namespace AdoBox
         }
         public void AddPC2BOX(String s)
         {
+            eventsLog.Items.Add(new MyItem() { pc2box = s, box2pc = ""});
+            eventsLog.SelectedIndex = eventsLog.Items.Count - 1;
+            eventsLog.ScrollIntoView(eventsLog.SelectedItem);
         }
 
         public void AddBOX2PC(String s)

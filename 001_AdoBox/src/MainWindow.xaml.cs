@@ -262,6 +262,15 @@ namespace AdoBox
 
         }
 
+        /// <summary>
+        /// Writes the first byte of bwrt to the box and logs it in the debug window.
+        /// </summary>
+        private void WriteToBox(byte[] bwrt)
+        {
+            port.Write(bwrt, 0, 1);
+            winD.AddPC2BOX(string.Format("0x{0:X}", bwrt[0]));
+        }
+
         private void Button_Click2(object sender, RoutedEventArgs e)
         {
             bool bToPrimaryMonitor = false;
@@ -397,11 +406,11 @@ namespace AdoBox
                     initState = 1;
                     byte[] bwrt = new byte[2];
                     bwrt[0] = 0xA1;
-                    port.Write(bwrt, 0, 1);
+                    WriteToBox(bwrt);
                     bwrt[0] = 0xA2;
-                    port.Write(bwrt, 0, 1);
+                    WriteToBox(bwrt);
                     bwrt[0] = 0xC1;
-                    port.Write(bwrt, 0, 1);
+                    WriteToBox(bwrt);
                 }
             }
             else if (state == 2)    // after pressing "Play!" button
@@ -478,9 +487,9 @@ namespace AdoBox
                 initState = 2;
                 byte[] bwrt = new byte[2];
                 bwrt[0] = 0xB0;
-                port.Write(bwrt, 0, 1);
+                WriteToBox(bwrt);
                 bwrt[0] = 0xC0;
-                port.Write(bwrt, 0, 1);
+                WriteToBox(bwrt);
                 
             }
             else if (state == 3)    // after selecting Question&Answer
@@ -531,9 +540,9 @@ namespace AdoBox
                 initState = 3;
                 byte[] bwrt = new byte[2];
                 bwrt[0] = 0xB0;
-                port.Write(bwrt, 0, 1);
+                WriteToBox(bwrt);
                 bwrt[0] = 0xC0;
-                port.Write(bwrt, 0, 1);
+                WriteToBox(bwrt);
             }
             else if (state == 4)    // final round between the players with the most points
             {
@@ -622,9 +631,9 @@ namespace AdoBox
 
                 initState = 4;
                 bwrt[0] = 0xB0;
-                port.Write(bwrt, 0, 1);
+                WriteToBox(bwrt);
                 bwrt[0] = 0xC0;
-                port.Write(bwrt, 0, 1);
+                WriteToBox(bwrt);
             }
         }
 
@@ -840,7 +849,7 @@ namespace AdoBox
                                                 }
                                                 byte[] bwrt = new byte[2];
                                                 bwrt[0] = 0xC0;
-                                                port.Write(bwrt, 0, 1);
+                                                WriteToBox(bwrt);
                                                 System.Windows.Forms.Timer t = new System.Windows.Forms.Timer();
                                                 t.Interval = 1000;
                                                 t.Tag = 0;
@@ -952,7 +961,7 @@ namespace AdoBox
 
                                         byte[] bwrt = new byte[2];
                                         bwrt[0] = 0xC0;
-                                        port.Write(bwrt, 0, 1);
+                                        WriteToBox(bwrt);
                                         System.Windows.Forms.Timer t = new System.Windows.Forms.Timer();
                                         t.Interval = 1000;
                                         t.Tag = 0;
@@ -1203,7 +1212,7 @@ namespace AdoBox
                 // Clearing a name sends 0xD0 plus the slot number (slot 3 gives 0xD3) and turns
                 // Play off again.
                 bwrt[0] = (byte)(0xD0 + (playerIndex & 0x0F));
-                port.Write(bwrt, 0, 1);
+                WriteToBox(bwrt);
                 PlayButton.IsEnabled = false;
             }
         }
@@ -1452,10 +1461,10 @@ namespace AdoBox
 
                 byte[] bwrt = new byte[2];
                 bwrt[0] = 0xc2;
-                port.Write(bwrt, 0, 1);
+                WriteToBox(bwrt);
 
                 bwrt[0] = 0xB0;  // Change state to =>"wait for poll"
-                port.Write(bwrt, 0, 1);
+                WriteToBox(bwrt);
 
 
             }
@@ -1533,10 +1542,10 @@ namespace AdoBox
 
             byte[] bwrt = new byte[2];
             bwrt[0] = 0xc3;
-            port.Write(bwrt, 0, 1);
+            WriteToBox(bwrt);
 
             bwrt[0] = 0xB0;  // Change state to =>"wait for poll"
-            port.Write(bwrt, 0, 1);
+            WriteToBox(bwrt);
 
             // After NextState(4), a non-zero state means a slot below the top score. Each such
             // slot gets 0xE0 | slot, so slot 4 gives 0xE4.
@@ -1545,7 +1554,7 @@ namespace AdoBox
                 if (playerInfo[i].iButtonState != 0)
                 {
                     bwrt[0] = (byte)(0xE0 | i);
-                    port.Write(bwrt, 0, 1);
+                    WriteToBox(bwrt);
                 }
             }
         }
@@ -1568,7 +1577,7 @@ namespace AdoBox
 
                 byte[] bwrt = new byte[2];
                 bwrt[0] = 0xb3;
-                port.Write(bwrt, 0, 1);
+                WriteToBox(bwrt);
             }
 
         }

@@ -1,0 +1,11 @@
+using System.Windows;
+
+namespace AdoBox
+{
+    /// <summary>
+    /// Opens MainWindow (StartupUri in App.xaml).
+    /// </summary>
+    public partial class App : Application
+    {
+    }
+}
