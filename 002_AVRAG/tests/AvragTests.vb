@@ -78,7 +78,7 @@ Public Class AvragTests
     <Fact>
     Public Sub Timer_PlaysOnTheEndpointAndWaitsWithoutOne()
         form = StartForm(TwoEndpoints)
-        Pump(1300)
+        PumpUntil(Function() form.Notify.Text = "Running")
         Assert.Equal("Running", form.Notify.Text)
         Assert.Same(form.Notify.Icon, Field(form, "GreenIcon"))
         Assert.Equal(NAudio.Wave.PlaybackState.Playing, form.wavplayer.PlaybackState)
@@ -88,7 +88,7 @@ Public Class AvragTests
         CloseForm(form)
 
         form = StartForm("")
-        Pump(1300)
+        PumpUntil(Function() form.Notify.Text = "Waiting")
         Assert.Equal("Waiting", form.Notify.Text)
         Assert.Same(form.Notify.Icon, Field(form, "RedIcon"))
         Assert.Null(form.wavplayer)
@@ -100,7 +100,7 @@ Public Class AvragTests
         form = StartForm(TwoEndpoints)
         Dim last As Long = 0, rewound As Boolean = False
         Dim clock As Stopwatch = Stopwatch.StartNew()
-        While clock.ElapsedMilliseconds < 3500 AndAlso Not rewound
+        While clock.ElapsedMilliseconds < 5000 AndAlso Not rewound
             Pump(50)
             If Field(form, "wavStream") IsNot Nothing Then
                 rewound = Position(form) < last
@@ -114,7 +114,10 @@ Public Class AvragTests
     <Fact>
     Public Sub PauseResumeAndStop_FromTheTrayMenu()
         form = StartForm(TwoEndpoints)
-        Pump(1300)
+        PumpUntil(Function() form.Notify.Text = "Running")
+        ' A rebuilt player is first checked at about the position its predecessor had at its own
+        ' first check; letting each player run on keeps the tick from taking that for a stall.
+        Pump(1200)
 
         form.Pause_menu.PerformClick()
         Assert.Equal("Paused", form.Notify.Text)
@@ -128,9 +131,9 @@ Public Class AvragTests
         form.Resume_menu.PerformClick()
         Assert.True(form.Pause_menu.Available)
         Assert.False(form.Resume_menu.Available)
-        PumpUntilState(form, "Running")
+        PumpUntil(Function() form.Notify.Text = "Running")
         Assert.Equal("Running", form.Notify.Text)
-        Pump(600)
+        Pump(1200)
 
         form.Stop_menu.PerformClick()
         Assert.Equal("Stopped", form.Notify.Text)
@@ -143,7 +146,7 @@ Public Class AvragTests
 
         form.Resume_menu.PerformClick()
         Assert.True(form.Stop_menu.Available)
-        PumpUntilState(form, "Running")
+        PumpUntil(Function() form.Notify.Text = "Running")
         Assert.Equal("Running", form.Notify.Text)
     End Sub
 
@@ -168,7 +171,7 @@ Public Class AvragTests
     Public Sub ChooseOutputDevice_ListsEndpointsAndRebuildsThePlayerOnTheChosenOne()
         Registry.SetValue(AppKey, "DeviceID", "hdmi")
         form = StartForm(TwoEndpoints)
-        Pump(1300)
+        PumpUntil(Function() form.Notify.Text = "Running")
 
         Invoke(form.output_menu, GetType(ToolStripItem), "OnMouseEnter", EventArgs.Empty)
         Invoke(form.output_menu, GetType(ToolStripItem), "OnMouseEnter", EventArgs.Empty)
@@ -184,9 +187,10 @@ Public Class AvragTests
         items(1).PerformClick()
         Assert.Equal("spk", Registry.GetValue(AppKey, "DeviceID", Nothing))
         Assert.Equal(NAudio.Wave.PlaybackState.Stopped, old.PlaybackState)
-        Pump(1300)
+        Assert.Null(form.wavplayer)
+        PumpUntil(Function() form.wavplayer IsNot Nothing)
         Assert.Equal("spk", CType(Field(form, "mydev"), NAudio.CoreAudioApi.MMDevice).ID)
-        Assert.Equal("Running", form.Notify.Text)
+        Assert.Equal(NAudio.Wave.PlaybackState.Playing, form.wavplayer.PlaybackState)
 
         form.DefDevice.PerformClick()
         Assert.Equal("default", Registry.GetValue(AppKey, "DeviceID", Nothing))

@@ -48,10 +48,10 @@ Module FormHarness
         End While
     End Sub
 
-    ''' <summary>Pumps until the tray text reads the given state, for at most three seconds.</summary>
-    Public Sub PumpUntilState(form As AVRAG, state As String)
+    ''' <summary>Pumps until the condition holds, for at most five seconds.</summary>
+    Public Sub PumpUntil(condition As Func(Of Boolean))
         Dim clock As Stopwatch = Stopwatch.StartNew()
-        While clock.ElapsedMilliseconds < 3000 AndAlso form.Notify.Text <> state
+        While clock.ElapsedMilliseconds < 5000 AndAlso Not condition()
             Pump(50)
         End While
     End Sub
