@@ -26,6 +26,7 @@ namespace AdoBox
         private WrapPanel[] coins = new WrapPanel[PLAYERS];
 
         private static readonly Brush LightOff = new SolidColorBrush(Color.FromRgb(0x40, 0x40, 0x40));
+        private static readonly Brush Dim = new SolidColorBrush(Color.FromArgb(0x80, 0, 0, 0));
         private static readonly string[] IconMarks = { "●", "✖", "★" };
 
         public Window1()
@@ -59,7 +60,7 @@ namespace AdoBox
                 coins[i] = new WrapPanel() { HorizontalAlignment = HorizontalAlignment.Center, MinHeight = 20 };
                 slot.Children.Add(coins[i]);
 
-                slots[i] = new Border() { Width = 170, Margin = new Thickness(5), Padding = new Thickness(5), CornerRadius = new CornerRadius(8), BorderThickness = new Thickness(4), BorderBrush = Brushes.Transparent, Background = new SolidColorBrush(Color.FromArgb(0x80, 0, 0, 0)), Child = slot, Visibility = Visibility.Hidden };
+                slots[i] = new Border() { Width = 170, Margin = new Thickness(5), Padding = new Thickness(5), CornerRadius = new CornerRadius(8), BorderThickness = new Thickness(4), BorderBrush = Brushes.Transparent, Background = Dim, Child = slot, Visibility = Visibility.Hidden };
                 players.Children.Add(slots[i]);
             }
         }
@@ -125,7 +126,7 @@ namespace AdoBox
         {
             leftAnswer.Text = left;
             rightAnswer.Text = right;
-            leftBox.Background = rightBox.Background = new SolidColorBrush(Color.FromArgb(0x80, 0, 0, 0));
+            leftBox.Background = rightBox.Background = Dim;
             author.Visibility = Visibility.Collapsed;
         }
 
@@ -137,7 +138,7 @@ namespace AdoBox
             Border win = side == 0 ? leftBox : rightBox;
             Border other = side == 0 ? rightBox : leftBox;
             win.Background = ((SolidColorBrush)win.BorderBrush).Clone();
-            other.Background = new SolidColorBrush(Color.FromArgb(0x80, 0, 0, 0));
+            other.Background = Dim;
             if (authorName.Text.Length > 0)
             {
                 author.Visibility = Visibility.Visible;
@@ -160,13 +161,13 @@ namespace AdoBox
             authorJob.Text = job;
             authorPhoto.Source = null;
             string photo = (Directory.GetCurrentDirectory() + "/people/" + name + ".jpg").Replace('é', 'e').Replace('è', 'e').Replace('ë', 'e');
-            if (name.Length > 0 && File.Exists(photo))
-            {
-                authorPhoto.Source = new BitmapImage(new Uri(photo));
-            }
             if (name.Length == 0)
             {
                 author.Visibility = Visibility.Collapsed;
+            }
+            else if (File.Exists(photo))
+            {
+                authorPhoto.Source = new BitmapImage(new Uri(photo));
             }
         }
 

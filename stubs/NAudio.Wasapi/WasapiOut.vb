@@ -10,7 +10,6 @@ Namespace NAudio.Wave
         Implements IDisposable
 
         Private Const ChunkMilliseconds As Integer = 10
-        Private ReadOnly device As MMDevice
         Private ReadOnly stateLock As New Object
         Private provider As IWaveProvider
         Private reader As Thread
@@ -18,7 +17,6 @@ Namespace NAudio.Wave
 
         Public Sub New(device As MMDevice, shareMode As AudioClientShareMode, useEventSync As Boolean, latency As Integer)
             If device Is Nothing Then Throw New ArgumentNullException(NameOf(device))
-            Me.device = device
         End Sub
 
         Public ReadOnly Property PlaybackState As PlaybackState
