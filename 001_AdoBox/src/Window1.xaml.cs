@@ -94,6 +94,7 @@ namespace AdoBox
         /// </summary>
         public void setButtonPress(int i, bool green, bool yellow)
         {
+            if (i >= PLAYERS) return;
             greenLights[i].Fill = green ? Brushes.LimeGreen : LightOff;
             yellowLights[i].Fill = yellow ? Brushes.Gold : LightOff;
         }
@@ -105,6 +106,7 @@ namespace AdoBox
 
         public void setVotedIcon(int i, bool a, bool b, bool c)
         {
+            if (i >= PLAYERS) return;
             votedIcons[i, 0].Visibility = a ? Visibility.Visible : Visibility.Collapsed;
             votedIcons[i, 1].Visibility = b ? Visibility.Visible : Visibility.Collapsed;
             votedIcons[i, 2].Visibility = c ? Visibility.Visible : Visibility.Collapsed;
