@@ -211,7 +211,8 @@ Public Class AVRAG
 
             If wavplayer Is Nothing Then
 
-                'There is no player instance, so create one.
+                'There is no player instance, so create one. The readers of the previous one are closed first.
+                If wavStream IsNot Nothing Then wavStream.Dispose()
                 If My.Computer.FileSystem.FileExists(Application.StartupPath & "\silentstream.wav") Then
                     'We use an external file if it exists
                     wavfile = New WaveFileReader(Application.StartupPath & "\silentstream.wav")
@@ -260,6 +261,7 @@ Public Class AVRAG
 
                 ' Both branches exit, so the Paused and Stopped checks below are reached only when
                 ' this check throws.
+                wavplayer.Dispose()
                 wavplayer = Nothing
                 Exit Sub
 
@@ -329,6 +331,7 @@ Public Class AVRAG
         ' This item is shown only while the Run value exists. DeleteValue throws if the value is
         ' absent.
         regKeyRun.DeleteValue("AVR Audio Guard")
+        regKeyRun.Close()
         If My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Run", "AVR Audio Guard", Nothing) Is Nothing Then
             'no registry entry found, so registry entry successfully removed.
             AddToStartup_menu.Visible = True
@@ -357,7 +360,7 @@ Public Class AVRAG
     Private Sub Pause_menu_Click(sender As Object, e As EventArgs) Handles Pause_menu.Click
 
         AudioTimer.Enabled = False
-        wavplayer.Pause()
+        If wavplayer IsNot Nothing Then wavplayer.Pause()
         Notify.Icon = BlueIcon
         Notify.Text = "Paused"
         Pause_menu.Visible = False
@@ -392,7 +395,11 @@ Public Class AVRAG
     Private Sub Stop_menu_Click(sender As Object, e As EventArgs) Handles Stop_menu.Click
 
         AudioTimer.Enabled = False
-        wavplayer.Stop()
+        If wavplayer IsNot Nothing Then
+            wavplayer.Stop()
+            wavplayer.Dispose()
+            wavStream.Dispose()
+        End If
         Notify.Icon = GreyIcon
         Notify.Text = "Stopped"
         wavplayer = Nothing
@@ -544,6 +551,7 @@ Public Class AVRAG
             ' That is at most 5 × TIMEOUT = 5 s of waiting, all on the UI thread, so the menu and
             ' timer are blocked meanwhile.
             For intloop As Integer = 0 To 5
+                ServObj1.Refresh()
                 If ServObj1.Status = ServiceProcess.ServiceControllerStatus.Stopped Or intloop = 5 Then
                     Exit For
                 Else
@@ -570,6 +578,7 @@ Public Class AVRAG
                 Exit Sub
             End Try
             For intloop As Integer = 0 To 5
+                ServObj2.Refresh()
                 If ServObj2.Status = ServiceProcess.ServiceControllerStatus.Running Or intloop = 5 Then
                     Exit For
                 Else
@@ -604,6 +613,7 @@ Public Class AVRAG
             ' The menu swap is reached only after the value is confirmed present, because
             ' DeleteValue throws on a missing value.
             regKeyRun.DeleteValue(Application.ExecutablePath)
+            regKeyRun.Close()
             RunAsUser.Visible = False
             RunAsAdmin.Visible = True
         End If

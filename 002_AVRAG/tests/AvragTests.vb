@@ -85,6 +85,10 @@ Public Class AvragTests
         Dim before As Long = Position(form)
         Pump(300)
         Assert.True(Position(form) > before)
+        Dim stalled As NAudio.Wave.WasapiOut = form.wavplayer
+        stalled.Pause()
+        PumpUntil(Function() form.wavplayer IsNot stalled)
+        Assert.Equal(NAudio.Wave.PlaybackState.Stopped, stalled.PlaybackState)
         CloseForm(form)
 
         form = StartForm("")
@@ -148,6 +152,14 @@ Public Class AvragTests
         Assert.True(form.Stop_menu.Available)
         PumpUntil(Function() form.Notify.Text = "Running")
         Assert.Equal("Running", form.Notify.Text)
+        CloseForm(form)
+
+        form = StartForm("")
+        PumpUntil(Function() form.Notify.Text = "Waiting")
+        form.Pause_menu.PerformClick()
+        Assert.Equal("Paused", form.Notify.Text)
+        form.Stop_menu.PerformClick()
+        Assert.Equal("Stopped", form.Notify.Text)
     End Sub
 
     <Fact>
