@@ -29,7 +29,7 @@ namespace AdoBox
                 // and ü are kept as they are. The folder is "people" under
                 // Directory.GetCurrentDirectory(), which is the working directory the process
                 // started in and need not be the folder of the executable.
-                testName = (Directory.GetCurrentDirectory() + "/people/" + Fragen.usersBoys[i, Fragen.NUMQUESTIONS + 1] + ".jpg").Replace("é", "e").Replace("è", "e").Replace("ë", "e");
+                testName = Directory.GetCurrentDirectory() + "/people/" + (Fragen.usersBoys[i, Fragen.NUMQUESTIONS + 1] + ".jpg").Replace("é", "e").Replace("è", "e").Replace("ë", "e");
                 // File.Exists also returns false when the path is invalid or the caller lacks
                 // permission to read it. A photo that is present but unreadable is reported the
                 // same way as a missing one.
@@ -43,7 +43,7 @@ namespace AdoBox
             for (int i = 0; i < Fragen.usersGirls.GetLength(0); i++)
             {
                 // This builds the same file name as for the boys, from the girls' name column.
-                testName = (Directory.GetCurrentDirectory() + "/people/" + Fragen.usersGirls[i, Fragen.NUMQUESTIONS + 1] + ".jpg").Replace("é", "e").Replace("è", "e").Replace("ë", "e");
+                testName = Directory.GetCurrentDirectory() + "/people/" + (Fragen.usersGirls[i, Fragen.NUMQUESTIONS + 1] + ".jpg").Replace("é", "e").Replace("è", "e").Replace("ë", "e");
                 if (!File.Exists(testName))
                 {
                     MessageBox.Show("USER PHOTO FOR " + Fragen.usersGirls[i, Fragen.NUMQUESTIONS + 1] + ", WAS NOT FOUND!");

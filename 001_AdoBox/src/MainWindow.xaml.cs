@@ -236,13 +236,15 @@ namespace AdoBox
 
                 try
                 {
-                    // port is already assigned when Open fails. A later click skips creation, and
-                    // NextState(1) tries Open again.
+                    // When Open fails, port is dropped again, so a later click creates and opens
+                    // the selected port here.
                     port.Open();
                     initState = 1;
                 }
                 catch (Exception exc)
                 {
+                    port.Dispose();
+                    port = null;
                     MessageBox.Show("Unable to connect ADO BOX:\n" + exc.ToString(), "Error",
                                 MessageBoxButton.OK, MessageBoxImage.Hand);
                     return;
@@ -399,6 +401,7 @@ namespace AdoBox
                         port.Open();
                     }
                     port.DiscardInBuffer();
+                    AdoBoxBytesIndex = AdoBoxBytesToRead = 0;
                     
 
                     timer.Start();
@@ -483,6 +486,7 @@ namespace AdoBox
 
                 // Presses still buffered from name entry are discarded before the game starts.
                 port.DiscardInBuffer();
+                AdoBoxBytesIndex = AdoBoxBytesToRead = 0;
 
                 initState = 2;
                 byte[] bwrt = new byte[2];
@@ -536,6 +540,7 @@ namespace AdoBox
                     playerInfo[i].iButtonState = 0;
                 }
                 port.DiscardInBuffer();
+                AdoBoxBytesIndex = AdoBoxBytesToRead = 0;
                 
                 initState = 3;
                 byte[] bwrt = new byte[2];
@@ -628,6 +633,7 @@ namespace AdoBox
                     }
                 }
                 port.DiscardInBuffer();
+                AdoBoxBytesIndex = AdoBoxBytesToRead = 0;
 
                 initState = 4;
                 bwrt[0] = 0xB0;
@@ -645,7 +651,7 @@ namespace AdoBox
         {
             if (port.BytesToRead > 0)
             {
-                for (int i = 0; i < port.BytesToRead; i++)
+                for (int i = 0, n = port.BytesToRead; i < n; i++)
                 {
                     // Incoming bytes are appended behind the unread ones in a 256-byte ring.
                     // AdoBoxBytesIndex is the read slot and AdoBoxBytesToRead the count not yet
@@ -1458,6 +1464,7 @@ namespace AdoBox
                 // Input gathered before the question appeared is thrown away, so early presses do
                 // not count.
                 port.DiscardInBuffer();
+                AdoBoxBytesIndex = AdoBoxBytesToRead = 0;
 
                 byte[] bwrt = new byte[2];
                 bwrt[0] = 0xc2;
@@ -1574,6 +1581,7 @@ namespace AdoBox
                 }
                 // Presses received before the final question appears are dropped here.
                 port.DiscardInBuffer();
+                AdoBoxBytesIndex = AdoBoxBytesToRead = 0;
 
                 byte[] bwrt = new byte[2];
                 bwrt[0] = 0xb3;

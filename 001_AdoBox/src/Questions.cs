@@ -100,14 +100,14 @@ namespace AdoBox
             // which the message boxes appear.
             for(int i = 0; i < usersBoys.GetLength(0); i++)
             {
-                // The accent replacement runs over the whole path, working directory included, and
-                // covers only é, è and ë. So "Hélène" is looked for as people/Helene.jpg and
+                // The accent replacement runs over the file name only, not the working directory,
+                // and covers only é, è and ë. So "Hélène" is looked for as people/Helene.jpg and
                 // "Gaëlle" as Gaelle.jpg, while "Loïc" keeps its ï and "Camille D." becomes
                 // "Camille D..jpg". Photo files must be named to match these results. The path is
                 // built from the current working directory, not from the executable's folder.
                 // File.Exists answers false instead of throwing on an invalid or unreadable path,
                 // so those cases show the same message as a missing file.
-                if(!File.Exists((Directory.GetCurrentDirectory() + "/people/" + usersBoys[i, NUMQUESTIONS + 1] + ".jpg").Replace('é', 'e').Replace('è','e').Replace('ë','e')))
+                if(!File.Exists(Directory.GetCurrentDirectory() + "/people/" + (usersBoys[i, NUMQUESTIONS + 1] + ".jpg").Replace('é', 'e').Replace('è','e').Replace('ë','e')))
                 {
                     // The message shows the name before accent replacement, so it can differ from
                     // the file name actually tested. Each missing photo opens its own modal box,
@@ -120,7 +120,7 @@ namespace AdoBox
             {
                 // Same check and the same three accent replacements as for usersBoys; a change to
                 // the photo naming rule has to be made in both loops.
-                if(!File.Exists((Directory.GetCurrentDirectory() + "/people/" + usersGirls[i, NUMQUESTIONS + 1] + ".jpg").Replace('é','e').Replace('è', 'e').Replace('ë', 'e')))
+                if(!File.Exists(Directory.GetCurrentDirectory() + "/people/" + (usersGirls[i, NUMQUESTIONS + 1] + ".jpg").Replace('é','e').Replace('è', 'e').Replace('ë', 'e')))
                 {
                     MessageBox.Show("USER PHOTO FOR " + (usersGirls[i, NUMQUESTIONS + 1]) + ", WAS NOT FOUND!");
                 }

@@ -162,7 +162,7 @@ namespace AdoBox
             authorName.Text = name;
             authorJob.Text = job;
             authorPhoto.Source = null;
-            string photo = (Directory.GetCurrentDirectory() + "/people/" + name + ".jpg").Replace('é', 'e').Replace('è', 'e').Replace('ë', 'e');
+            string photo = Directory.GetCurrentDirectory() + "/people/" + (name + ".jpg").Replace('é', 'e').Replace('è', 'e').Replace('ë', 'e');
             if (name.Length == 0)
             {
                 author.Visibility = Visibility.Collapsed;

@@ -86,7 +86,7 @@ namespace AdoBox.Tests
             {
                 foreach (int r in Rows(table))
                 {
-                    string photo = (Directory.GetCurrentDirectory() + "/people/" + table[r, table.GetLength(1) - 1] + ".jpg").Replace('é', 'e').Replace('è', 'e').Replace('ë', 'e');
+                    string photo = Directory.GetCurrentDirectory() + "/people/" + (table[r, table.GetLength(1) - 1] + ".jpg").Replace('é', 'e').Replace('è', 'e').Replace('ë', 'e');
                     Assert.True(File.Exists(photo), photo);
                 }
             }
