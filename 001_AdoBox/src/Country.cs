@@ -77,7 +77,7 @@ namespace AdoBox
         /// country, its capital (the right answer) and another country's capital (the wrong
         /// answer), never equal to the right one.
         /// </summary>
-        public static String[] getRandomCounty()
+        public static String[] getRandomCountry()
         {
             Random random = new Random();
             int COUNTRY = random.Next() % countries.GetLength(0);

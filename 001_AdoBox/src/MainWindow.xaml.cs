@@ -118,18 +118,18 @@ namespace AdoBox
             Fragen.QuestionsCheckImages();
 
             //Search for Ado BOX:
-            using (var searcher2 = new ManagementObjectSearcher(@"SELECT * FROM WIN32_SerialPort"))
+            using (var searcher = new ManagementObjectSearcher(@"SELECT * FROM WIN32_SerialPort"))
             {
                 
                 string[] portnames = System.IO.Ports.SerialPort.GetPortNames();
-                   foreach (var manObj in searcher2.Get())
+                   foreach (var manObj in searcher.Get())
                     {
                         var m = (ManagementObject)manObj;
                         // The outer loop runs once per device, but this guard fills the list only
                         // on the first pass.
                         if (comNames.Count == 0)
                         {
-                            var ports = searcher2.Get().Cast<ManagementBaseObject>().ToList();
+                            var ports = searcher.Get().Cast<ManagementBaseObject>().ToList();
 
 
                             // Keeps only port names that WMI also reports, formatted as "COM3 -
@@ -187,7 +187,7 @@ namespace AdoBox
             }
 
             //check for sound control programm, and start it if it's not already running
-            if ( bool.Parse(Properties.Settings.Default["avr"].ToString()))
+            if (Properties.Settings.Default.avr)
             {
 
                 bool bIsAVRAudioRunning = false;
@@ -1314,7 +1314,7 @@ namespace AdoBox
                 {
                     String[] countryData;
 
-                    countryData = Country.getRandomCounty();
+                    countryData = Country.getRandomCountry();
                     Random r = new Random();
                     Question = countryData[0];
                     // Next() is never negative, so % 2 is 0 or 1. countryData[1] is treated as the
@@ -1388,7 +1388,7 @@ namespace AdoBox
                 if (bIsCapitalGame)
                 {
                     string[] countryData;
-                    countryData = Country.getRandomCounty();
+                    countryData = Country.getRandomCountry();
                     Random r = new Random();
                     Question = countryData[0];
 
@@ -1489,7 +1489,7 @@ namespace AdoBox
                 {
                     string[] countryData;
 
-                    countryData = Country.getRandomCounty();
+                    countryData = Country.getRandomCountry();
                     Random r = new Random();
                     Question = countryData[0];
                     iRightAnswerIndex = (r.Next()) % 2;

@@ -17,7 +17,7 @@ namespace AdoBox.Tests
         {
             for (int draw = 0; draw < 200; draw++)
             {
-                string[] countryData = Country.getRandomCounty();
+                string[] countryData = Country.getRandomCountry();
 
                 Assert.Equal(3, countryData.Length);
                 int row = Rows(Country.countries).Single(r => Country.countries[r, 0] == countryData[0]);
