@@ -66,28 +66,26 @@ namespace AdoBox
             Random rand = new Random();
 			
             // Get random question
-            int maxint = Fragen.NUMQUESTIONS;
             // Next() never returns a negative number, so the remainder is 0..NUMQUESTIONS-1 and
             // always names an answer column, never the occupation or name column. Example: Next()
             // returning 1000 gives 1000 % 17 = 14, the column answering "Ich hätte niemals
             // gedacht...". The same column index is used in whichever table the coin flip picks
             // below.
-            int refQuestion = rand.Next() % maxint;
+            int refQuestion = rand.Next() % Fragen.NUMQUESTIONS;
 
             // Better name for the question
             String question = ""; // the question
-            String targetAnswer = ""; // the value of the answer <<<<
-            String falseAnswer = ""; // the girl's name
+            String targetAnswer = ""; // the value of the answer
+            String girlName = ""; // the girl's name
             // Both branches set this to a name from usersBoys, either the speaker's or the other
             // choice's.
-            String targetPerson = ""; // the boy's name <<<<
-            // Whatever the name suggests, both branches leave this holding the name of the person
-            // who actually gave targetAnswer. Comparing a chosen name with this slot tells whether
-            // the pick was right.
-            String falsePerson = ""; // display winner <<<<
+            String boyName = ""; // the boy's name
+            // Both branches leave this holding the name of the person who actually gave
+            // targetAnswer. Comparing a chosen name with this slot tells whether the pick was right.
+            String speakerName = ""; // display winner
             String occupation = ""; // display occupation
 
-            // Find a grill or a boy
+            // Find a girl or a boy
             if (rand.Next() % 2 == 0)
             {
                 // Boy
@@ -105,10 +103,10 @@ namespace AdoBox
                     // make this call spin forever. Each pass draws independently, so the same row
                     // can come up again.
                     targetAnswer = Fragen.usersBoys[randomPeopleTake, refQuestion];
-                    targetPerson = Fragen.usersBoys[randomPeopleTake, Fragen.NUMQUESTIONS + 1];
+                    boyName = Fragen.usersBoys[randomPeopleTake, Fragen.NUMQUESTIONS + 1];
                     // The drawn boy is the speaker, so the speaker slot gets his name as well. The
                     // girl added after the loop is only the other choice.
-                    falsePerson = targetPerson;
+                    speakerName = boyName;
                     // This is the occupation of the person who gave the statement, not of the
                     // other choice.
                     occupation = Fragen.usersBoys[randomPeopleTake, Fragen.NUMQUESTIONS];
@@ -119,9 +117,9 @@ namespace AdoBox
                 // cells is as likely to be drawn as any other.
                 int maxpeople2 = Fragen.usersGirls.GetLength(0);
                 int randomPeopleTake2 = rand.Next() % maxpeople2;
-                // This fills the girl slot with the other choice, while targetPerson and
-                // falsePerson both hold the speaking boy's name.
-                falseAnswer = Fragen.usersGirls[randomPeopleTake2, Fragen.NUMQUESTIONS + 1];
+                // This fills the girl slot with the other choice, while boyName and
+                // speakerName both hold the speaking boy's name.
+                girlName = Fragen.usersGirls[randomPeopleTake2, Fragen.NUMQUESTIONS + 1];
             }
             else
             {
@@ -134,10 +132,10 @@ namespace AdoBox
                     // column refQuestion with 3 or more characters, and an empty usersGirls makes
                     // the modulo above throw DivideByZeroException.
                     targetAnswer = Fragen.usersGirls[randomPeopleTake2, refQuestion];
-                    // In this branch falseAnswer carries the speaker's own name. Slot 2 therefore
+                    // In this branch girlName carries the speaker's own name. Slot 2 therefore
                     // still holds a girl's name and slot 3 a boy's name, whichever gender spoke.
-                    falseAnswer = Fragen.usersGirls[randomPeopleTake2, Fragen.NUMQUESTIONS + 1];
-                    falsePerson = falseAnswer;
+                    girlName = Fragen.usersGirls[randomPeopleTake2, Fragen.NUMQUESTIONS + 1];
+                    speakerName = girlName;
                     // The occupation comes from the speaking girl's row, column NUMQUESTIONS.
                     occupation = Fragen.usersGirls[randomPeopleTake2, Fragen.NUMQUESTIONS];
                 }
@@ -146,13 +144,13 @@ namespace AdoBox
                 // name is needed. An empty usersBoys throws DivideByZeroException here.
                 int maxpeople = Fragen.usersBoys.GetLength(0);
                 int randomPeopleTake = rand.Next() % maxpeople;
-                // This fills the boy slot with the other choice, while falseAnswer and falsePerson
+                // This fills the boy slot with the other choice, while girlName and speakerName
                 // both hold the speaking girl's name.
-                targetPerson = Fragen.usersBoys[randomPeopleTake, Fragen.NUMQUESTIONS + 1];
+                boyName = Fragen.usersBoys[randomPeopleTake, Fragen.NUMQUESTIONS + 1];
             }
 
             // Return all string
-            return new String[6] { question, targetAnswer, falseAnswer, targetPerson, falsePerson, occupation};
+            return new String[6] { question, targetAnswer, girlName, boyName, speakerName, occupation};
         }
 
         // Les questions du jeux

@@ -139,24 +139,21 @@ namespace AdoBox
             // the same seed draw the same question, sex, author and decoy.
             Random random = new Random();
 
-            // Next() never returns a negative value, so the modulo on the line after the comment
-            // gives a question index from 0 to 16 for the 17 stems. An empty questions array would
-            // make this a division by zero and throw DivideByZeroException.
-            int NUM_QUESTIONS = NUMQUESTIONS;
-
+            // Next() never returns a negative value, so the modulo below gives a question index
+            // from 0 to 16 for the 17 stems. An empty questions array would make this a division
+            // by zero and throw DivideByZeroException.
             //Get question
-            int QUESTION = random.Next() % NUM_QUESTIONS;
+            int QUESTION = random.Next() % NUMQUESTIONS;
 
-            String RESPONSE ="";
-            String RESPONSEUSERNAM = "";
-            String RESPONSEUSERFIRSTNAME = "";
+            String QUESTIONTEXT ="";
+            String ANSWER = "";
+            String GIRLNAME = "";
 
-            // The two branches give these locals different roles. With a boy author, OTHERUSERNAME
-            // and OTHERUSERFIRSTNAME both hold his name and RESPONSEUSERFIRSTNAME holds the decoy
-            // girl. With a girl author, RESPONSEUSERFIRSTNAME and OTHERUSERFIRSTNAME both hold her
-            // name and OTHERUSERNAME holds the decoy boy.
-            String OTHERUSERNAME ="";
-            String OTHERUSERFIRSTNAME ="";
+            // The two branches give these locals different roles. With a boy author, BOYNAME and
+            // AUTHORNAME both hold his name and GIRLNAME holds the decoy girl. With a girl author,
+            // GIRLNAME and AUTHORNAME both hold her name and BOYNAME holds the decoy boy.
+            String BOYNAME ="";
+            String AUTHORNAME ="";
 
             String HINT ="";
 
@@ -175,22 +172,22 @@ namespace AdoBox
                     // DivideByZeroException here.
                     int BOYA = random.Next() % No_BOYS;
 
-                    // RESPONSEUSERNAM receives the answer cell itself. The loop redraws the
+                    // ANSWER receives the answer cell itself. The loop redraws the
                     // person, never the question, until that cell has at least three characters.
                     // This skips empty cells and short fillers such as the "." Camille D. gave for
                     // question 11. It relies on every question column of usersBoys holding at
                     // least one answer of three or more characters; a column with none would keep
                     // this loop spinning forever.
-                    RESPONSEUSERNAM = usersBoys[BOYA, QUESTION];
+                    ANSWER = usersBoys[BOYA, QUESTION];
 
-                    // The author's name goes into both OTHERUSERNAME and OTHERUSERFIRSTNAME, slots
+                    // The author's name goes into both BOYNAME and AUTHORNAME, slots
                     // 3 and 4 of the result. All three assignments are redone on every pass, so
                     // name and hint always come from the same row as the accepted answer.
-                    OTHERUSERNAME = usersBoys[BOYA, NUMQUESTIONS + 1];
-                    OTHERUSERFIRSTNAME = OTHERUSERNAME;
+                    BOYNAME = usersBoys[BOYA, NUMQUESTIONS + 1];
+                    AUTHORNAME = BOYNAME;
                     // Cell NUMQUESTIONS is the job hint, for example "Bibliothécaire" for Bernard.
                     HINT = usersBoys[BOYA, NUMQUESTIONS];
-                }while (RESPONSEUSERNAM.Length < 3);
+                }while (ANSWER.Length < 3);
                 //Choose a second person B
                 {
                     // The decoy comes from the other table, so it is always of the other sex and
@@ -203,7 +200,7 @@ namespace AdoBox
 
                     // The decoy girl's name lands in slot 2, the slot that holds the author
                     // herself in the girl branch.
-                    RESPONSEUSERFIRSTNAME = usersGirls[GIRLB, NUMQUESTIONS + 1];
+                    GIRLNAME = usersGirls[GIRLB, NUMQUESTIONS + 1];
                 }
             }
             else
@@ -218,16 +215,16 @@ namespace AdoBox
                     // Same redraw rule as the boy branch, now over usersGirls: every question
                     // column there needs at least one answer of three or more characters, or this
                     // loop never ends.
-                    RESPONSEUSERNAM = usersGirls[GIRLA, QUESTION];
+                    ANSWER = usersGirls[GIRLA, QUESTION];
 
-                    // The author's name fills both RESPONSEUSERFIRSTNAME and OTHERUSERFIRSTNAME,
+                    // The author's name fills both GIRLNAME and AUTHORNAME,
                     // slots 2 and 4 of the result, and like the hint is reassigned on every pass
                     // so it matches the accepted answer.
-                    RESPONSEUSERFIRSTNAME = usersGirls[GIRLA, NUMQUESTIONS + 1];
-                    OTHERUSERFIRSTNAME = RESPONSEUSERFIRSTNAME;
+                    GIRLNAME = usersGirls[GIRLA, NUMQUESTIONS + 1];
+                    AUTHORNAME = GIRLNAME;
                     // Cell NUMQUESTIONS is the job hint, for example "Géologue" for Amélie.
                     HINT = usersGirls[GIRLA, NUMQUESTIONS];
-                }while (RESPONSEUSERNAM.Length < 3);
+                }while (ANSWER.Length < 3);
                 //Choose a second person B
                 {
                     int No_BOYS = usersBoys.GetLength(0);
@@ -237,17 +234,18 @@ namespace AdoBox
 
                     // The decoy boy's name lands in slot 3, the slot that holds the author himself
                     // in the boy branch.
-                    OTHERUSERNAME = usersBoys[BOYB, NUMQUESTIONS + 1];
+                    BOYNAME = usersBoys[BOYB, NUMQUESTIONS + 1];
                 }
             }
 
-            // The result always has six slots in this order: RESPONSE, the answer text, a girl's
-            // first name, a boy's first name, the author's first name, and the author's job hint.
+            // The result always has six slots in this order: the question text (left empty), the
+            // answer text, a girl's first name, a boy's first name, the author's first name, and
+            // the author's job hint.
             // Slot 2 is a girl and slot 3 a boy in both branches. So which of them wrote the
             // answer shows only by comparing with slot 4. Example: if Loïc is drawn, slots 3 and 4
             // are both "Loïc", slot 5 is "Animateur-trice radio" and slot 2 is some girl from
             // usersGirls.
-            return new String[] { RESPONSE, RESPONSEUSERNAM, RESPONSEUSERFIRSTNAME, OTHERUSERNAME, OTHERUSERFIRSTNAME, HINT };
+            return new String[] { QUESTIONTEXT, ANSWER, GIRLNAME, BOYNAME, AUTHORNAME, HINT };
         }
 
     }
