@@ -184,13 +184,13 @@ Public Class AVRAG
 
     End Sub
 
-    Private Function IsPaused(ByVal wavstreamx As Long) As Boolean
+    Private Function IsPaused(ByVal position As Long) As Boolean
 
         ' A position unchanged since the previous tick counts as stalled. With the 500 ms timer,
         ' playback must advance within half a second. An unset OldFilePos compares equal to 0, so
         ' a first call at position 0 reports paused.
-        If OldFilePos = wavstreamx Then Return True
-        OldFilePos = wavstreamx
+        If OldFilePos = position Then Return True
+        OldFilePos = position
 
         ' Looping mode rewinds the stream at its end, so the same player keeps going. In single
         ' mode the stream runs out, the position stops moving, and the player is rebuilt from the
@@ -387,8 +387,7 @@ Public Class AVRAG
         Aboutmsg = Aboutmsg & "commercially or as part of a commercial product with the express permission of the creator." & Chr(13) & Chr(13)
         Aboutmsg = Aboutmsg & "The software is provided AS-IS without express or implied warranty of any kind."
 
-        ' CInt("0" & 64) is 64, the information-icon style.
-        MsgBox(Aboutmsg, CInt("0" & 64), "About AVR Audio Guard")
+        MsgBox(Aboutmsg, MsgBoxStyle.Information, "About AVR Audio Guard")
 
     End Sub
 
