@@ -124,7 +124,6 @@ namespace AdoBox
                 string[] portnames = System.IO.Ports.SerialPort.GetPortNames();
                    foreach (var manObj in searcher.Get())
                     {
-                        var m = (ManagementObject)manObj;
                         // The outer loop runs once per device, but this guard fills the list only
                         // on the first pass.
                         if (comNames.Count == 0)
